@@ -116,9 +116,9 @@ Namespace IDAutomation.Windows.Forms.RFID
 				Dim count As Integer = CInt(field.Substring(2, 3))
 				Dim value As String = field.Substring(5)
 				If field(1) = "b"c Then
-					If value.Replace("0", "").Replace("1", "") <> "" Then Return Bad("The binary field '" & field & "' holds more than 0 and 1.")
+					If value.Replace("0", "").Replace("1", "") <> "" Then Return Bad("The binary field '" & field & "' holds something other than 0 and 1.")
 				Else
-					If value = "" OrElse Not IsDigits(value) Then Return Bad("The number field '" & field & "' holds more than digits.")
+					If value = "" OrElse Not IsDigits(value) Then Return Bad("The number field '" & field & "' holds something other than digits.")
 					Dim number As BigInteger = BigInteger.Parse(value)
 					value = ""
 					While number > 0
