@@ -9,6 +9,7 @@ Imports Xunit
 ''' </summary>
 Public Class Form1Tests
 	Private Const SampleHex As String = "3074257BF4625F8000000002"
+	Private Const ZebraCommand As String = "^XA^RFW,H^FD" & SampleHex & "^FS^XZ"
 	Private Const PrinterFile As String = "/tmp/RFIDPrinter.out"
 
 	Private Shared Function ShowForm1() As Form1
@@ -68,7 +69,7 @@ Public Class Form1Tests
 			f.cmdRefreshData.PerformClick()
 			Assert.Equal("001100000111010000100101011110111111010001100010010111111000000000000000000000000000000000000010", f.txtBinaryToEncode.Text)
 			Assert.Equal(SampleHex, f.txtHexToEncode.Text)
-			Assert.Equal("^XA^RFW,H^FD" & SampleHex & "^FS^XZ", f.txtEncoderCommand.Text)
+			Assert.Equal(ZebraCommand, f.txtEncoderCommand.Text)
 			Assert.Equal("^XA^RS8^XZ", f.txtPrinterCommand.Text)
 			Assert.False(f.txtErrorMessage.Visible)
 		End Using
@@ -115,7 +116,7 @@ Public Class Form1Tests
 			Assert.Equal("96", f.txtTagBitSize.Text)
 			Assert.True(f.txtErrorMessage.Visible)
 			Assert.Contains("96 bits", f.txtErrorMessage.Text)
-			Assert.Equal("^XA^RFW,H^FD" & SampleHex & "^FS^XZ", f.txtEncoderCommand.Text)
+			Assert.Equal(ZebraCommand, f.txtEncoderCommand.Text)
 		End Using
 	End Sub
 
@@ -124,7 +125,7 @@ Public Class Form1Tests
 		Using f As Form1 = ShowForm1()
 			f.chkPrintData.Checked = False
 			Dim closed As String = Nothing
-			Assert.Equal("^XA^RS8^XZ^XA^RFW,H^FD" & SampleHex & "^FS^XZ", Encode(f, DialogResult.OK, closed))
+			Assert.Equal("^XA^RS8^XZ" & ZebraCommand, Encode(f, DialogResult.OK, closed))
 			Assert.Equal("", closed)
 		End Using
 	End Sub
@@ -134,7 +135,7 @@ Public Class Form1Tests
 		Using f As Form1 = ShowForm1()
 			Dim closed As String = Nothing
 			Dim printed As String = Encode(f, DialogResult.OK, closed)
-			Assert.StartsWith("^XA^RS8^XZ^XA^RFW,H^FD" & SampleHex & "^FS^XZ%!PS", printed)
+			Assert.StartsWith("^XA^RS8^XZ" & ZebraCommand & "%!PS", printed)
 			Assert.Contains("showpage", printed)
 			Assert.Equal("", closed)
 		End Using
