@@ -80,6 +80,7 @@ Public Class Form1
 			Else
 				MsgBox("An error occurred while trying to print; Check to make sure a printer is installed and working properly.", MsgBoxStyle.OkOnly, "ERROR:")
 			End If
+			frmPrinters.Dispose()
 			frmPrinters = Nothing
 		Catch ex As Exception
 			MsgBox("An error occurred while trying to print; Check to make sure a printer is installed and working properly." & vbCr & vbLf & ex.Message, MsgBoxStyle.OkOnly, "ERROR:")
@@ -153,10 +154,12 @@ Public Class Form1
 		g.PageScale = 1
 
 		g.DrawString(Me.Text, Me.Font, Brushes.Black, 0, 0)
-		g.DrawString("contoso.example RFID Example", New Font("Arial", 10), New System.Drawing.SolidBrush(Color.Black), 20, 90)
+		Using labelFont As New Font("Arial", 10)
+			g.DrawString("contoso.example RFID Example", labelFont, Brushes.Black, 20, 90)
+		End Using
 
 		Barcode1.DataToEncode = "Component Barcode1"
-		Barcode1.PaintOnGraphics(g, 20, 550)
+		Barcode1.PaintOnGraphics(g, 20, 100)
 	End Sub
 
 	Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles txtPrinterCommand.TextChanged

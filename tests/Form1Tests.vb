@@ -138,6 +138,21 @@ Public Class Form1Tests
 			Assert.StartsWith("^XA^RS8^XZ" & ZebraCommand & "%!PS", printed)
 			Assert.Contains("showpage", printed)
 			Assert.Equal("", closed)
+
+			' The page, rendered as on the printer, shows the barcode: bars half an inch tall.
+			File.WriteAllText("/tmp/label.ps", printed.Substring(printed.IndexOf("%!PS")), Text.Encoding.GetEncoding(28591))
+			Process.Start(New ProcessStartInfo("gs", "-q -dNOPAUSE -dBATCH -sDEVICE=pnggray -r96 -sOutputFile=/tmp/label.png /tmp/label.ps") With {.UseShellExecute = False}).WaitForExit()
+			Dim tallest As Integer = 0
+			Using page As New System.Drawing.Bitmap("/tmp/label.png")
+				For x As Integer = 0 To page.Width - 1
+					Dim run As Integer = 0
+					For y As Integer = 0 To page.Height - 1
+						run = If(page.GetPixel(x, y).R = 0, run + 1, 0)
+						tallest = Math.Max(tallest, run)
+					Next
+				Next
+			End Using
+			Assert.InRange(tallest, 44, 52)
 		End Using
 	End Sub
 
