@@ -12,14 +12,8 @@ Namespace IDAutomation.Windows.Forms.LinearBarCode
 		''' <summary>
 		''' Draws the barcode at x, y in the Graphics' page units, one module per 1/96 inch, half an inch tall. </summary>
 		Public Sub PaintOnGraphics(g As Graphics, x As Single, y As Single)
-			Dim perInch As Single = 96
-			Select Case g.PageUnit
-				Case GraphicsUnit.Millimeter : perInch = 25.4F
-				Case GraphicsUnit.Point : perInch = 72
-				Case GraphicsUnit.Inch : perInch = 1
-				Case GraphicsUnit.Document : perInch = 300
-			End Select
-			Dim moduleWidth As Single = perInch / 96 / g.PageScale
+			' Millimetres, as the label page uses; any other unit counts as 1/96 inch.
+			Dim moduleWidth As Single = If(g.PageUnit = GraphicsUnit.Millimeter, 25.4F / 96, 1) / g.PageScale
 			Dim modules As Boolean() = New Code128Writer().encode(DataToEncode)
 			For i As Integer = 0 To modules.Length - 1
 				If modules(i) Then g.FillRectangle(Brushes.Black, x + i * moduleWidth, y, moduleWidth, 48 * moduleWidth)
