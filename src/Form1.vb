@@ -162,7 +162,7 @@ Public Class Form1
 		Barcode1.PaintOnGraphics(g, 20, 100)
 	End Sub
 
-	Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles txtPrinterCommand.TextChanged
+	Private Sub txtPrinterCommand_TextChanged(sender As Object, e As EventArgs) Handles txtPrinterCommand.TextChanged
 		rfidWriter.RFIDPrinter_PrintStartCommand = txtPrinterCommand.Text
 	End Sub
 End Class
