@@ -41,7 +41,7 @@ Partial Class Form1
 		Me.label5 = New System.Windows.Forms.Label()
 		Me.txtEncoderSuffix = New System.Windows.Forms.TextBox()
 		Me.label4 = New System.Windows.Forms.Label()
-		Me.txtEncoderPefix = New System.Windows.Forms.TextBox()
+		Me.txtEncoderPrefix = New System.Windows.Forms.TextBox()
 		Me.label2 = New System.Windows.Forms.Label()
 		Me.txtHexToEncode = New System.Windows.Forms.TextBox()
 		Me.label1 = New System.Windows.Forms.Label()
@@ -125,7 +125,7 @@ Partial Class Form1
 		Me.groupBox1.Controls.Add(Me.label5)
 		Me.groupBox1.Controls.Add(Me.txtEncoderSuffix)
 		Me.groupBox1.Controls.Add(Me.label4)
-		Me.groupBox1.Controls.Add(Me.txtEncoderPefix)
+		Me.groupBox1.Controls.Add(Me.txtEncoderPrefix)
 		Me.groupBox1.Controls.Add(Me.label2)
 		Me.groupBox1.Controls.Add(Me.txtHexToEncode)
 		Me.groupBox1.Controls.Add(Me.label1)
@@ -209,14 +209,14 @@ Partial Class Form1
 		Me.label4.TabIndex = 9
 		Me.label4.Text = "Encoder Prefix:"
 		' 
-		' txtEncoderPefix
+		' txtEncoderPrefix
 		' 
-		Me.txtEncoderPefix.Location = New System.Drawing.Point(8, 154)
-		Me.txtEncoderPefix.Multiline = True
-		Me.txtEncoderPefix.Name = "txtEncoderPefix"
-		Me.txtEncoderPefix.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-		Me.txtEncoderPefix.Size = New System.Drawing.Size(624, 42)
-		Me.txtEncoderPefix.TabIndex = 8
+		Me.txtEncoderPrefix.Location = New System.Drawing.Point(8, 154)
+		Me.txtEncoderPrefix.Multiline = True
+		Me.txtEncoderPrefix.Name = "txtEncoderPrefix"
+		Me.txtEncoderPrefix.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+		Me.txtEncoderPrefix.Size = New System.Drawing.Size(624, 42)
+		Me.txtEncoderPrefix.TabIndex = 8
 		' 
 		' label2
 		' 
@@ -321,7 +321,7 @@ Partial Class Form1
 	Friend WithEvents label5 As System.Windows.Forms.Label
 	Friend WithEvents txtEncoderSuffix As System.Windows.Forms.TextBox
 	Friend WithEvents label4 As System.Windows.Forms.Label
-	Friend WithEvents txtEncoderPefix As System.Windows.Forms.TextBox
+	Friend WithEvents txtEncoderPrefix As System.Windows.Forms.TextBox
 	Friend WithEvents label2 As System.Windows.Forms.Label
 	Friend WithEvents txtHexToEncode As System.Windows.Forms.TextBox
 	Friend WithEvents label1 As System.Windows.Forms.Label

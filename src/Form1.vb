@@ -91,8 +91,8 @@ Public Class Form1
 		RefreshData()
 	End Sub
 
-	Private Sub txtEncoderPefix_TextChanged(sender As Object, e As EventArgs) Handles txtEncoderPefix.TextChanged
-		rfidWriter.EncoderPrefix = txtEncoderPefix.Text
+	Private Sub txtEncoderPrefix_TextChanged(sender As Object, e As EventArgs) Handles txtEncoderPrefix.TextChanged
+		rfidWriter.EncoderPrefix = txtEncoderPrefix.Text
 	End Sub
 
 	Private Sub txtEncoderSuffix_TextChanged(sender As Object, e As EventArgs) Handles txtEncoderSuffix.TextChanged
@@ -125,7 +125,7 @@ Public Class Form1
 
 			' Each assignment here fires that box's TextChanged handler, so the writer's
 			' prefix, suffix and start command are set again from what is shown.
-			txtEncoderPefix.Text = rfidWriter.EncoderPrefix
+			txtEncoderPrefix.Text = rfidWriter.EncoderPrefix
 			txtEncoderSuffix.Text = rfidWriter.EncoderSuffix
 			txtEncoderCommand.Text = rfidWriter.EncoderCommand
 			txtPrinterCommand.Text = rfidWriter.RFIDPrinter_PrintStartCommand

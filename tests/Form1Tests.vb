@@ -80,7 +80,7 @@ Public Class Form1Tests
 		Using f As Form1 = ShowForm1()
 			Dim esc As String = Chr(27)
 			f.cboEncoderDeviceType.SelectedItem = "SatoSBPL"
-			Assert.Equal(esc & "A" & esc & "IP0e:h,epc:", f.txtEncoderPefix.Text)
+			Assert.Equal(esc & "A" & esc & "IP0e:h,epc:", f.txtEncoderPrefix.Text)
 			Assert.Equal(";" & esc & "Q1" & esc & "Z", f.txtEncoderSuffix.Text)
 			Assert.Equal(esc & "A" & esc & "IP0e:h,epc:" & SampleHex & ";" & esc & "Q1" & esc & "Z", f.txtEncoderCommand.Text)
 			Assert.Equal("", f.txtPrinterCommand.Text)
@@ -90,7 +90,7 @@ Public Class Form1Tests
 	<Fact>
 	Public Sub EditedPrefixAndTagSizeComeOutInCommand()
 		Using f As Form1 = ShowForm1()
-			f.txtEncoderPefix.Text = "<start>"
+			f.txtEncoderPrefix.Text = "<start>"
 			f.txtTagBitSize.Text = "128"
 			f.cmdRefreshData.PerformClick()
 			Assert.Equal("<start>" & SampleHex & "00000000^FS^XZ", f.txtEncoderCommand.Text)
