@@ -266,7 +266,7 @@ Partial Class Form1
 		' 
 		' PictureBox2
 		' 
-		Me.PictureBox2.Image = CType((resources.GetObject("PictureBox2.Image")), System.Drawing.Image)
+		Me.PictureBox2.Image = CType(resources.GetObject("PictureBox2.Image"), System.Drawing.Image)
 		Me.PictureBox2.Location = New System.Drawing.Point(8, 400)
 		Me.PictureBox2.Name = "PictureBox2"
 		Me.PictureBox2.Size = New System.Drawing.Size(472, 56)
@@ -284,7 +284,7 @@ Partial Class Form1
 		' Form1
 		' 
 		Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
-		Me.BackColor = System.Drawing.Color.FromArgb((CInt(230)), (CInt(230)), (CInt(230)))
+		Me.BackColor = System.Drawing.Color.FromArgb(230, 230, 230)
 		Me.ClientSize = New System.Drawing.Size(656, 637)
 		Me.Controls.Add(Me.Label8)
 		Me.Controls.Add(Me.label7)
@@ -295,8 +295,8 @@ Partial Class Form1
 		Me.Controls.Add(Me.chkPrintData)
 		Me.Controls.Add(Me.groupBox1)
 		Me.Controls.Add(Me.cboEncoderDeviceType)
-		Me.ForeColor = System.Drawing.Color.FromArgb((CInt(192)), (CInt(0)), (CInt(0)))
-		Me.Icon = CType((resources.GetObject("$this.Icon")), System.Drawing.Icon)
+		Me.ForeColor = System.Drawing.Color.FromArgb(192, 0, 0)
+		Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
 		Me.Name = "Form1"
 		Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
 		Me.Text = " Contoso RFID Encoder Example"

@@ -30,11 +30,9 @@ Public Class Form1
 		txtTagData.Text = "~b00800110000~n0033~n0035~n0240614141~n020100734~n0380002"
 		txtTagBitSize.Text = "96"
 
-		Dim encodeTypes As Type = GetType(RFIDComponent.EncoderDeviceTypes)
-		Dim s As String
 		' GetNames returns the names in value order, which lets the selected index stand for
 		' the enum value.
-		For Each s In System.Enum.GetNames(encodeTypes)
+		For Each s As String In System.Enum.GetNames(GetType(RFIDComponent.EncoderDeviceTypes))
 			cboEncoderDeviceType.Items.Add(s)
 		Next s
 	End Sub 'Form1_Load
@@ -45,12 +43,12 @@ Public Class Form1
 	''' <param name="e"></param>
 	Private Sub cmdToPrinter_Click(sender As Object, e As EventArgs) Handles cmdToPrinter.Click
 		rfidWriter.DataToEncode = txtTagData.Text
-		Dim printername As [String]
+		Dim printername As String
 		Try
 			Dim frmPrinters As New frmPrintersDialog(printername)
 			frmPrinters.ShowDialog(Me)
 			' A blank printer name counts as failure, the same as a cancelled dialog.
-			If (frmPrinters.DialogResult = System.Windows.Forms.DialogResult.OK And (Not (frmPrinters.cboPrinter.Text = ""))) Then
+			If frmPrinters.DialogResult = System.Windows.Forms.DialogResult.OK And frmPrinters.cboPrinter.Text <> "" Then
 				printername = frmPrinters.cboPrinter.Text
 
 				' This fills the preview boxes and the writer's alert before the alert is

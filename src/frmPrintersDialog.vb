@@ -10,8 +10,7 @@ Public Class frmPrintersDialog
 	''' <param name="printerName"></param>
 	Public Sub New(printerName As String)
 		InitializeComponent()
-		Dim p As String
-		For Each p In PrinterSettings.InstalledPrinters
+		For Each p As String In PrinterSettings.InstalledPrinters
 			cboPrinter.Items.Add(p)
 		Next p
 		' Mono's Items.Contains throws on Nothing, so Nothing is looked up as "".
